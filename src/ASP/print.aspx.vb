@@ -594,7 +594,9 @@ Partial Public Class admin_emergencyaccess_print_aspx
         Me.AddWrappedFileDependencies(__fileDependencies)
         ' Request validation is off for this page and, unless a child turns it back on, for its
         ' children too, matching the directive.
+#If Not MONO Then
         Me.ValidateRequestMode = Global.System.Web.UI.ValidateRequestMode.Disabled
+#End If
     End Sub
 
     <DebuggerNonUserCode()>
