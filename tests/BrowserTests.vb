@@ -1,5 +1,3 @@
-Imports OpenQA.Selenium.Chrome
-
 ''' <summary>The page in headless Chromium, inside the RadWindow stand-in (/radwindow.html).</summary>
 Public Class BrowserTests
     Implements IDisposable
