@@ -6,6 +6,12 @@ Namespace Passwordstate
     ''' </summary>
     Public Module Database
 
+        Private Function Connect() As NpgsqlConnection
+            Dim connection As New NpgsqlConnection(System.Configuration.ConfigurationManager.ConnectionStrings("Passwordstate").ConnectionString)
+            connection.Open()
+            Return connection
+        End Function
+
         Private Function NewCommand(ByVal connection As NpgsqlConnection, ByVal sql As String, ByVal values As Object()) As NpgsqlCommand
             Dim command As New NpgsqlCommand(sql, connection)
             For i As Integer = 0 To values.Length - 1
@@ -16,8 +22,7 @@ Namespace Passwordstate
 
         Public Function Query(ByVal sql As String, ByVal ParamArray values As Object()) As DataTable
             Dim dtResult As New DataTable
-            Using connection As New NpgsqlConnection(System.Configuration.ConfigurationManager.ConnectionStrings("Passwordstate").ConnectionString)
-                connection.Open()
+            Using connection As NpgsqlConnection = Connect()
                 Using reader As NpgsqlDataReader = NewCommand(connection, sql, values).ExecuteReader()
                     dtResult.Load(reader)
                 End Using
@@ -26,8 +31,7 @@ Namespace Passwordstate
         End Function
 
         Public Sub Execute(ByVal sql As String, ByVal ParamArray values As Object())
-            Using connection As New NpgsqlConnection(System.Configuration.ConfigurationManager.ConnectionStrings("Passwordstate").ConnectionString)
-                connection.Open()
+            Using connection As NpgsqlConnection = Connect()
                 NewCommand(connection, sql, values).ExecuteNonQuery()
             End Using
         End Sub
