@@ -32,11 +32,10 @@ Partial Class admin_emergencyaccess_print
     End Sub
 
     Public Sub PopulateFields()
-        Dim dtEmerg As New DataTable
-        dtEmerg = EmergencyAccess.QueryEmergencyAccessPassword()
+        Dim dtEmerg As DataTable = EmergencyAccess.QueryEmergencyAccessPassword()
 
         If dtEmerg.Rows.Count = 0 Then
-            HttpContext.Current.Session("FunctionCall") = "Page = " + Page.Request.Url.AbsolutePath + ", Method = " + MethodBase.GetCurrentMethod().Name.ToString()
+            HttpContext.Current.Session("FunctionCall") = "Page = " + Page.Request.Url.AbsolutePath + ", Method = " + MethodBase.GetCurrentMethod().Name
             ' False lets the method finish, so the table is still disposed and both labels stay
             ' empty.
             Response.Redirect("/error/recordnotfound.aspx", False)
